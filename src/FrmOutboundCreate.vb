@@ -1,0 +1,313 @@
+Imports RenleTro
+Imports RenleTro.Velvalin.Core
+
+''' <summary>
+''' Dialog that collects one outbound unit's fields, writes each one back into the FrmMain fields,
+''' and then adds a tile and its footage to FrmMain.
+''' </summary>
+Public Class FrmOutboundCreate
+    Private mMachineCenter As MachineCenter
+    Private mParent As FrmMain
+    Private mProdRun As ProductionRunMaster
+    Private mScannedPCs As Integer
+
+    ''' <summary>
+    ''' Rows are matched by the code text in column 0. Only the codes listed below get a drop-down
+    ''' in column 1; every other row keeps a plain text cell.
+    ''' </summary>
+    Private Sub LoadColumns()
+        For Each rrCurrentRow As DataGridViewRow In dgvInputs.Rows
+            If rrCurrentRow.Cells(0).Value IsNot Nothing Then
+                Dim barcodeLine As String = rrCurrentRow.Cells(0).Value.ToString.Trim
+
+                If barcodeLine = "101" Or barcodeLine = "102" Or barcodeLine = "107" Or barcodeLine = "105" Or barcodeLine = "204" Or barcodeLine = "211" Then
+                    Dim ccColumn As New DataGridViewComboBoxCell
+                    ccColumn.FlatStyle = FlatStyle.Flat
+                    If barcodeLine = "101" Then
+                        'Items
+                        ccColumn.Items.AddRange({"-", "1", "1.25", "1.5", "1.75", "2"})
+                        'Default Value
+                        If Not mParent.mThickness Is Nothing Then
+                            ' Starts from the thickness the main form last saved, so repeated
+                            ' units keep the same choice.
+                            ccColumn.Value = mParent.mThickness
+                        End If
+                    ElseIf barcodeLine = "102" Then
+                        'Items
+                        ccColumn.Items.AddRange({"-", "C", "F", "T"})
+                    ElseIf barcodeLine = "107" Then
+                        'Items
+                        ccColumn.Items.AddRange({"-", "2", "5"})
+                    ElseIf barcodeLine = "204" Then
+                        'Items
+                        ccColumn.Items.AddRange({"-", "24", "32"})
+                    ElseIf barcodeLine = "211" Then
+                        'Items
+                        ccColumn.Items.AddRange({"-", "16", "24", "32"})
+                    ElseIf barcodeLine = "105" Then
+                        'Items
+                        Dim arrItemCodes As String() = mMachineCenter.ItemCodes.Split(",")
+                        ' Each comma-separated entry of the machine center's ItemCodes becomes one
+                        ' item, exactly as written.
+                        ccColumn.Items.AddRange(arrItemCodes)
+                    End If
+
+                    If barcodeLine = "101" Then
+                        ' On SLEEPER and DOUBLE BLADE the thickness stays a free-text cell, so any
+                        ' value can be typed rather than only the listed sizes.
+                        If mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOUBLE BLADE" Then
+
+                        Else
+                            rrCurrentRow.Cells(1) = ccColumn
+                        End If
+                    Else
+                        rrCurrentRow.Cells(1) = ccColumn
+                    End If
+                End If
+            End If
+        Next
+
+        ' Any drop-down still without a value gets its first item "-". This means every drop-down
+        ' holds a value before saving.
+        For Each rrCurrentRow As DataGridViewRow In dgvInputs.Rows
+            If TypeOf rrCurrentRow.Cells(1) Is DataGridViewComboBoxCell Then
+                Dim comboCell As DataGridViewComboBoxCell = CType(rrCurrentRow.Cells(1), DataGridViewComboBoxCell)
+                If comboCell.Value Is Nothing OrElse String.IsNullOrWhiteSpace(comboCell.Value.ToString()) Then
+                    comboCell.Value = comboCell.Items(0)
+                End If
+            End If
+        Next
+    End Sub
+
+    Private Sub AddTileEvent(ByVal sender As Object, ByVal e As EventArgs) Handles btnCreate.Click
+        If dgvInputs.Rows.Count > 0 Then
+
+            ' Drop-down rows are read first and then skipped with Continue For. Thickness (101)
+            ' appears in both Select blocks because it is a drop-down on some machine centers and
+            ' text on others.
+            For Each rrCurrent As DataGridViewRow In dgvInputs.Rows
+                If TypeOf rrCurrent.Cells(1) Is DataGridViewComboBoxCell Then
+                    Dim comboCell As DataGridViewComboBoxCell = CType(rrCurrent.Cells(1), DataGridViewComboBoxCell)
+                    Dim cellValue As String = If(comboCell.Value IsNot Nothing, comboCell.Value.ToString(), "")
+                    Dim codeValue As String = rrCurrent.Cells(0).Value.ToString.Trim
+                    Select Case codeValue
+                        Case "101"
+                            mParent.mThickness = cellValue
+                        Case "102"
+                            mParent.mSpecies = cellValue
+                        Case "107"
+                            mParent.mGrade = cellValue
+                        Case "105"
+                            mParent.mItemCode = cellValue
+                        Case "204"
+                            mParent.mPly = cellValue
+                        Case "211"
+                            mParent.mNumOfFill = cellValue
+                    End Select
+
+                    Continue For
+                End If
+                ' Empty text cells are skipped, so that FrmMain field keeps whatever it held
+                ' before.
+                If rrCurrent.Cells(0).Value IsNot Nothing AndAlso rrCurrent.Cells(1).Value IsNot Nothing Then
+
+                    Dim FieldName As String = rrCurrent.Cells(0).Value.ToString.Trim
+                    Dim FieldValue As String = rrCurrent.Cells(1).Value.ToString.Trim
+                    Select Case FieldName
+                        Case "505"
+                            mParent.mAvgLength = FieldValue
+                        Case "510"
+                            mParent.mPieces = FieldValue
+                        Case "304"
+                            mParent.mLF = FieldValue
+                        Case "309"
+                            mParent.mBF = FieldValue
+                        Case "101"
+                            mParent.mThickness = FieldValue
+                        Case "103"
+                            mParent.mCap = FieldValue
+                        Case "209"
+                            mParent.mFill = FieldValue
+                        Case "104"
+                            mParent.mWidth = FieldValue
+                        Case "207"
+                            mParent.mVendor = FieldValue
+                        Case "305"
+                            mParent.mWorkCenter = FieldValue
+                        Case "202"
+                            mParent.mCountedBy = FieldValue
+                        Case "501"
+                            mParent.mLengths = FieldValue
+                    End Select
+
+
+                End If
+            Next
+        End If
+
+        ' The listed sizes map directly. Any other text must parse as a number here, or
+        ' Double.Parse throws and the save stops.
+        Dim mThickness As Double
+        If mParent.mThickness = "1" Then
+            mThickness = 1
+        ElseIf mParent.mThickness = "1.25" Then
+            mThickness = 1.25
+        ElseIf mParent.mThickness = "1.5" Then
+            mThickness = 1.5
+        ElseIf mParent.mThickness = "1.75" Then
+            mThickness = 1.75
+        ElseIf mParent.mThickness = "2" Then
+            mThickness = 2
+        Else
+            mThickness = Double.Parse(mParent.mThickness)
+        End If
+        Dim mWidth As Double
+        ' A width that does not parse leaves mWidth at 0, and so does the "-" placeholder.
+        Double.TryParse(mParent.mWidth, mWidth)
+        Dim mBF As Double
+        Dim mPieces As Double
+        Dim mAvgLength As Double
+        If mMachineCenter.MachineCenter = "STACKER" Then
+            ' For example, BF 100 with width 4 and thickness 2 gives floor(1200 / 2) = 600.
+            ' mAvgLength then takes the entered BF unchanged.
+            mBF = Math.Floor((mParent.mBF * 12) / (mWidth / mThickness))
+            mAvgLength = mParent.mBF
+        ElseIf mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "RETURN BACK" Or mMachineCenter.MachineCenter = "WASTE FINNS" Or mMachineCenter.MachineCenter = "CHIPPER" Or mMachineCenter.MachineCenter = "TRIM SAW" Or mMachineCenter.MachineCenter = "OUTBOUND PALLET" Or mMachineCenter.MachineCenter = "RETURN PALLET" Then
+            Double.TryParse(mParent.mPieces, mPieces)
+            Double.TryParse(mParent.mAvgLength, mAvgLength)
+            ' mBF holds linear feet here and mAvgLength becomes board feet. For example, 10 pieces
+            ' × 8 ft = 80 LF, and 80 × 4 × 1.5 / 12 = 40 BF.
+            mBF = Math.Ceiling(mPieces * mAvgLength)
+            mAvgLength = Math.Ceiling((mBF * mWidth * mThickness) / 12)
+        Else
+            Double.TryParse(mParent.mAvgLength, mAvgLength)
+            ' For example, LF 96, width 6 and thickness 1 give 48. From here on, mAvgLength
+            ' carries the board-foot figure used for the label, the tile and the running total.
+            mAvgLength = Math.Ceiling((mParent.mLF * mWidth * mThickness) / 12)
+        End If
+        Dim qty As Integer
+        Integer.TryParse(mParent.mInput, qty)
+        ' Create new UnitMaster
+        Dim newPallet As New RenleTro.Velvalin.Core.UnitMaster With {
+            .ProdRun = mProdRun.ProdRun,
+            .InboundUnit = CStr(0),
+            .OutboundUnit = CStr(0),
+            .UMCost = qty,
+            .CountedBy = mParent.mCountedBy,
+            .UnusedMaterialAmt = 0,
+            .MaterialUM = Me.mMachineCenter.OutputQuantityUnit,
+            .ItemCode = "",
+            .Lengths = qty,
+            .OutputProcess = Me.mMachineCenter.MachineCenter,
+            .Vendor = "",
+            .PO_Nbr = "",
+            .TimeStamp = Date.Now
+        }
+        Dim newInfo As New VelvalinLabel
+        ' DOCK units are labelled toward STACKER and all others toward DOCK. The label number is
+        ' the same either way.
+        If mMachineCenter.MachineCenter = "DOCK" Then
+            newInfo.Direction = "STACKER"
+            newInfo.LabelNum = mParent.CurrentLabelNum.ToString("0")
+        Else
+            newInfo.Direction = "DOCK"
+            newInfo.LabelNum = mParent.CurrentLabelNum.ToString("0")
+        End If
+        newInfo.MachineCenter = Me.mMachineCenter.MachineCenter
+        newInfo.MachineID = App.Configuration.MachineID
+        newInfo.Type = cbType.Text
+        ' When no LF was entered, mBF is used instead. Outside the STACKER and piece-count
+        ' branches mBF is still 0.
+        If Not String.IsNullOrWhiteSpace(mParent.mLF) Then
+            newInfo.LF = mParent.mLF
+        Else
+            newInfo.LF = mBF.ToString
+        End If
+        If Not String.IsNullOrWhiteSpace(mParent.mPly) Then
+            newInfo.Ply = mParent.mPly & " PLY"
+        End If
+        newInfo.Cap = mParent.mCap
+        newInfo.Fill = mParent.mFill
+        newInfo.NumOfFill = mParent.mNumOfFill
+        newInfo.BF = mAvgLength.ToString
+        ' Only the piece-count branch sets mPieces, so other machine centers print a blank PC.
+        If mPieces > 0 Then
+            newInfo.PC = mPieces.ToString
+        Else
+            newInfo.PC = ""
+        End If
+
+        ' Inch marks are stripped for the label. Each of these FrmMain fields must hold a string,
+        ' not Nothing, or Replace throws.
+        newInfo.Width = mParent.mWidth.Replace("""", "")
+        newInfo.Grade = mParent.mGrade.Replace("""", "")
+        newInfo.Thickness = mParent.mThickness.Replace("""", "")
+        newInfo.Species = mParent.mSpecies.Replace("""", "")
+        newInfo.Lengths = mParent.mLengths.Replace("""", "")
+        newInfo.Vendor = mParent.mVendor.Replace("""", "")
+        newInfo.WorkCenter = mParent.mWorkCenter.Replace("""", "")
+        newInfo.CountedBy = mParent.mCountedBy.Replace("""", "")
+        ' "/" is written as the current culture's date separator.
+        newInfo.DateField = Date.Now.ToString("MM/dd/yy")
+        newInfo.ProductSize = mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.ToString.Replace("""", "")
+
+        If mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOUBLE BLADE" Then
+            ' For example, species C, item code A, thickness 2, width 3.5 and lengths 8 give
+            ' "CA2x3.508". Width is right-padded with zeros to four characters.
+            newInfo.ItemCode = mParent.mSpecies & mParent.mItemCode & mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0") & mParent.mLengths.Replace("""", "")
+        Else
+            If mMachineCenter.WidthRequired Then
+                If mMachineCenter.MachineCenter = "" Then
+                    ' Only the first character of thickness is kept, so "1.25" and "1.5" both give
+                    ' "1". An empty thickness makes Substring throw.
+                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0") & ""
+                Else
+                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0")
+                End If
+            Else
+                ' This form has no "x" and no grade. For example, C, 2, X and width 4 give
+                ' "C2X4000".
+                newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mItemCode & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0")
+            End If
+
+            If mMachineCenter.MachineCenter = "STACKER" Or mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOCK" Then
+                newInfo.ItemCode = newInfo.ItemCode & "4D"
+            ElseIf mParent.mLengths.ToLower.Contains("rls") Or mParent.mLengths.Contains("RLS") Then
+                newInfo.ItemCode = newInfo.ItemCode & "4D"
+            Else
+                If Not String.IsNullOrWhiteSpace(mParent.mLengths.Replace("""", "")) Then
+                    newInfo.ItemCode = newInfo.ItemCode & mParent.mLengths
+                End If
+            End If
+        End If
+        ' The tile caption reads, for example, "40 x BF" when the output unit is BF.
+        mParent.AddOutboundTile(mAvgLength.ToString & " x " & Me.mMachineCenter.OutputQuantityUnit, newInfo, False)
+        mParent.TotalInput += mAvgLength
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' Quotes are removed before editing, so the operator works on the bare number.
+    ''' </summary>
+    Private Sub dgvInputs_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvInputs.CellBeginEdit
+        Dim cell = dgvInputs.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If cell.Value IsNot Nothing Then
+            Dim cleanedValue = cell.Value.ToString().Replace("""", "")
+            cell.Value = cleanedValue
+        End If
+    End Sub
+
+    Private Sub dgvInputs_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles dgvInputs.CellEndEdit
+        ' Ensure index is valid
+        If dgvInputs Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
+
+        Dim value As DataGridViewCell = dgvInputs.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If value Is Nothing Then Exit Sub
+
+        ' A cleared cell becomes "-", matching the drop-down placeholder. The save then stores "-"
+        ' in the matching FrmMain field.
+        If value.Value Is Nothing OrElse String.IsNullOrWhiteSpace(value.Value.ToString()) Then
+            value.Value = "-"
+        End If
+    End Sub
+End Class
