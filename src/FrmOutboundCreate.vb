@@ -12,6 +12,24 @@ Public Class FrmOutboundCreate
     Private mScannedPCs As Integer
 
     ''' <summary>
+    ''' Opens the dialog for one machine center and production run, with one row for each field
+    ''' code that the save reads.
+    ''' </summary>
+    Public Sub New(ByVal parent As FrmMain, ByVal center As MachineCenter, ByVal prodRun As ProductionRunMaster)
+        InitializeComponent()
+        mParent = parent
+        mMachineCenter = center
+        mProdRun = prodRun
+        lblMachineCenter.Text = center.MachineCenter
+        ' The rows are a fixed list; under Mono a blank new row makes LoadColumns' second loop throw.
+        dgvInputs.AllowUserToAddRows = False
+        For Each code As String In {"101", "102", "103", "104", "105", "107", "202", "204", "207", "209", "211", "304", "305", "309", "501", "505", "510"}
+            dgvInputs.Rows.Add(code, Nothing)
+        Next
+        LoadColumns()
+    End Sub
+
+    ''' <summary>
     ''' Rows are matched by the code text in column 0. Only the codes listed below get a drop-down
     ''' in column 1; every other row keeps a plain text cell.
     ''' </summary>
