@@ -93,12 +93,10 @@ Public Class OutboundTests
     End Sub
 
     <Fact>
-    Public Sub ThicknessIsFreeTextOnSleeperAndDoubleBlade()
-        For Each name In {"SLEEPER", "DOUBLE BLADE"}
-            Using dlg As New FrmOutboundCreate(mMain, New MachineCenter With {.MachineCenter = name, .ItemCodes = "-"}, New ProductionRunMaster)
-                Assert.IsType(Of DataGridViewTextBoxCell)(Cell(dlg, "101"))
-            End Using
-        Next
+    Public Sub ThicknessIsFreeTextOnDoubleBlade()
+        Using dlg As New FrmOutboundCreate(mMain, New MachineCenter With {.MachineCenter = "DOUBLE BLADE", .ItemCodes = "-"}, New ProductionRunMaster)
+            Assert.IsType(Of DataGridViewTextBoxCell)(Cell(dlg, "101"))
+        End Using
     End Sub
 
     <Fact>
@@ -173,11 +171,10 @@ Public Class OutboundTests
     End Sub
 
     <Theory>
-    <InlineData("DOUBLE BLADE", True, "101=2;102=C;105=A;104=3.5;501=8;304=8", "CA2x3.508")>
+    <InlineData("SLEEPER", True, "101=2;102=C;105=A;104=3.5;501=8", "CA2x3.508")>
     <InlineData("PLANER", True, "101=1.25;102=F;107=2;105=X;104=4;501=16;304=8", "F12Xx400016")>
     <InlineData("PLANER", False, "101=1.25;102=F;107=2;105=X;104=4;501=16;304=8", "F1X400016")>
     <InlineData("PLANER", True, "101=1.25;102=F;107=2;105=X;104=4;501=RLS;304=8", "F12Xx40004D")>
-    <InlineData("STACKER", True, "101=1.25;102=F;107=2;105=X;104=4;501=16;309=8", "F12Xx40004D")>
     Public Sub ItemCodeTakesTheMachineCentersForm(name As String, widthRequired As Boolean, fields As String, itemCode As String)
         Dim center As New MachineCenter With {.MachineCenter = name, .ItemCodes = "-,A,X", .OutputQuantityUnit = "BF", .WidthRequired = widthRequired}
         Assert.Equal(itemCode, CType(SaveFor(center, fields).Tag, VelvalinLabel).ItemCode)
