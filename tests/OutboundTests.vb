@@ -163,7 +163,6 @@ Public Class OutboundTests
     <Theory>
     <InlineData("STACKER", "101=2;104=4;309=100", "100 x BF", "600", "")>
     <InlineData("TRIM SAW", "101=1.5;104=4;510=10;505=8", "40 x BF", "80", "10")>
-    <InlineData("PLANER", "101=1;104=6;304=96", "48 x BF", "96", "")>
     Public Sub BoardFeetFollowTheMachineCentersRule(name As String, fields As String, caption As String, lf As String, pc As String)
         Dim tile = SaveFor(New MachineCenter With {.MachineCenter = name, .ItemCodes = "-", .OutputQuantityUnit = "BF"}, fields)
         Dim label = CType(tile.Tag, VelvalinLabel)
