@@ -163,8 +163,8 @@ Public Class FrmOutboundCreate
             Next
         End If
 
-        ' The listed sizes map directly. Any other text must parse as a number here, or
-        ' Double.Parse throws and the save stops.
+        ' The listed sizes map directly. Any other text that does not parse, such as the "-"
+        ' placeholder, leaves mThickness at 0.
         Dim mThickness As Double
         If mParent.mThickness = "1" Then
             mThickness = 1
@@ -177,7 +177,7 @@ Public Class FrmOutboundCreate
         ElseIf mParent.mThickness = "2" Then
             mThickness = 2
         Else
-            mThickness = Double.Parse(mParent.mThickness)
+            Double.TryParse(mParent.mThickness, mThickness)
         End If
         Dim mWidth As Double
         ' A width that does not parse leaves mWidth at 0, and so does the "-" placeholder.
@@ -186,10 +186,11 @@ Public Class FrmOutboundCreate
         Dim mPieces As Double
         Dim mAvgLength As Double
         If mMachineCenter.MachineCenter = "STACKER" Then
-            ' For example, BF 100 with width 4 and thickness 2 gives floor(1200 / 2) = 600.
-            ' mAvgLength then takes the entered BF unchanged.
-            mBF = Math.Floor((mParent.mBF * 12) / (mWidth / mThickness))
-            mAvgLength = mParent.mBF
+            ' mAvgLength takes the entered BF, and mBF holds linear feet. For example, BF 100
+            ' with width 4 and thickness 2 gives floor(1200 / 8) = 150. Without a width or
+            ' thickness mBF stays 0.
+            Double.TryParse(mParent.mBF, mAvgLength)
+            If mWidth * mThickness <> 0 Then mBF = Math.Floor((mAvgLength * 12) / (mWidth * mThickness))
         ElseIf mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "RETURN BACK" Or mMachineCenter.MachineCenter = "WASTE FINNS" Or mMachineCenter.MachineCenter = "CHIPPER" Or mMachineCenter.MachineCenter = "TRIM SAW" Or mMachineCenter.MachineCenter = "OUTBOUND PALLET" Or mMachineCenter.MachineCenter = "RETURN PALLET" Then
             Double.TryParse(mParent.mPieces, mPieces)
             Double.TryParse(mParent.mAvgLength, mAvgLength)
@@ -199,9 +200,11 @@ Public Class FrmOutboundCreate
             mAvgLength = Math.Ceiling((mBF * mWidth * mThickness) / 12)
         Else
             Double.TryParse(mParent.mAvgLength, mAvgLength)
-            ' For example, LF 96, width 6 and thickness 1 give 48. From here on, mAvgLength
-            ' carries the board-foot figure used for the label, the tile and the running total.
-            mAvgLength = Math.Ceiling((mParent.mLF * mWidth * mThickness) / 12)
+            ' mBF takes the entered LF; a blank or "-" LF counts as 0. For example, LF 96, width 6
+            ' and thickness 1 give 48. From here on, mAvgLength carries the board-foot figure used
+            ' for the label, the tile and the running total.
+            Double.TryParse(mParent.mLF, mBF)
+            mAvgLength = Math.Ceiling((mBF * mWidth * mThickness) / 12)
         End If
         Dim qty As Integer
         Integer.TryParse(mParent.mInput, qty)
@@ -235,7 +238,7 @@ Public Class FrmOutboundCreate
         newInfo.MachineID = App.Configuration.MachineID
         newInfo.Type = cbType.Text
         ' When no LF was entered, mBF is used instead. Outside the STACKER and piece-count
-        ' branches mBF is still 0.
+        ' branches mBF is then 0.
         If Not String.IsNullOrWhiteSpace(mParent.mLF) Then
             newInfo.LF = mParent.mLF
         Else

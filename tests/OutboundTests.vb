@@ -161,8 +161,12 @@ Public Class OutboundTests
     End Sub
 
     <Theory>
-    <InlineData("STACKER", "101=2;104=4;309=100", "100 x BF", "600", "")>
+    <InlineData("STACKER", "101=2;104=4;309=100", "100 x BF", "150", "")>
+    <InlineData("STACKER", "101=2;104=4", "0 x BF", "0", "")>
+    <InlineData("STACKER", "101=2;309=100", "100 x BF", "0", "")>
     <InlineData("TRIM SAW", "101=1.5;104=4;510=10;505=8", "40 x BF", "80", "10")>
+    <InlineData("PLANER", "104=6;304=96", "0 x BF", "96", "")>
+    <InlineData("PLANER", "101=2;104=6", "0 x BF", "0", "")>
     Public Sub BoardFeetFollowTheMachineCentersRule(name As String, fields As String, caption As String, lf As String, pc As String)
         Dim tile = SaveFor(New MachineCenter With {.MachineCenter = name, .ItemCodes = "-", .OutputQuantityUnit = "BF"}, fields)
         Dim label = CType(tile.Tag, VelvalinLabel)
