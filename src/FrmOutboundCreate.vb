@@ -34,52 +34,51 @@ Public Class FrmOutboundCreate
     ''' in column 1; every other row keeps a plain text cell.
     ''' </summary>
     Private Sub LoadColumns()
-        For Each rrCurrentRow As DataGridViewRow In dgvInputs.Rows
-            If rrCurrentRow.Cells(0).Value IsNot Nothing Then
-                Dim barcodeLine As String = rrCurrentRow.Cells(0).Value.ToString.Trim
+        For Each row As DataGridViewRow In dgvInputs.Rows
+            If row.Cells(0).Value IsNot Nothing Then
+                Dim fieldCode As String = row.Cells(0).Value.ToString.Trim
 
-                If barcodeLine = "101" Or barcodeLine = "102" Or barcodeLine = "107" Or barcodeLine = "105" Or barcodeLine = "204" Or barcodeLine = "211" Then
-                    Dim ccColumn As New DataGridViewComboBoxCell
-                    ccColumn.FlatStyle = FlatStyle.Flat
-                    If barcodeLine = "101" Then
+                If fieldCode = "101" Or fieldCode = "102" Or fieldCode = "107" Or fieldCode = "105" Or fieldCode = "204" Or fieldCode = "211" Then
+                    Dim comboCell As New DataGridViewComboBoxCell
+                    comboCell.FlatStyle = FlatStyle.Flat
+                    If fieldCode = "101" Then
                         'Items
-                        ccColumn.Items.AddRange({"-", "1", "1.25", "1.5", "1.75", "2"})
+                        comboCell.Items.AddRange({"-", "1", "1.25", "1.5", "1.75", "2"})
                         'Default Value
                         If Not mParent.mThickness Is Nothing Then
                             ' Starts from the thickness the main form last saved, so repeated
                             ' units keep the same choice.
-                            ccColumn.Value = mParent.mThickness
+                            comboCell.Value = mParent.mThickness
                         End If
-                    ElseIf barcodeLine = "102" Then
+                    ElseIf fieldCode = "102" Then
                         'Items
-                        ccColumn.Items.AddRange({"-", "C", "F", "T"})
-                    ElseIf barcodeLine = "107" Then
+                        comboCell.Items.AddRange({"-", "C", "F", "T"})
+                    ElseIf fieldCode = "107" Then
                         'Items
-                        ccColumn.Items.AddRange({"-", "2", "5"})
-                    ElseIf barcodeLine = "204" Then
+                        comboCell.Items.AddRange({"-", "2", "5"})
+                    ElseIf fieldCode = "204" Then
                         'Items
-                        ccColumn.Items.AddRange({"-", "24", "32"})
-                    ElseIf barcodeLine = "211" Then
+                        comboCell.Items.AddRange({"-", "24", "32"})
+                    ElseIf fieldCode = "211" Then
                         'Items
-                        ccColumn.Items.AddRange({"-", "16", "24", "32"})
-                    ElseIf barcodeLine = "105" Then
+                        comboCell.Items.AddRange({"-", "16", "24", "32"})
+                    ElseIf fieldCode = "105" Then
                         'Items
-                        Dim arrItemCodes As String() = mMachineCenter.ItemCodes.Split(",")
                         ' Each comma-separated entry of the machine center's ItemCodes becomes one
                         ' item, exactly as written.
-                        ccColumn.Items.AddRange(arrItemCodes)
+                        comboCell.Items.AddRange(mMachineCenter.ItemCodes.Split(","))
                     End If
 
-                    If barcodeLine = "101" Then
+                    If fieldCode = "101" Then
                         ' On SLEEPER and DOUBLE BLADE the thickness stays a free-text cell, so any
                         ' value can be typed rather than only the listed sizes.
                         If mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOUBLE BLADE" Then
 
                         Else
-                            rrCurrentRow.Cells(1) = ccColumn
+                            row.Cells(1) = comboCell
                         End If
                     Else
-                        rrCurrentRow.Cells(1) = ccColumn
+                        row.Cells(1) = comboCell
                     End If
                 End If
             End If
@@ -87,9 +86,9 @@ Public Class FrmOutboundCreate
 
         ' Any drop-down still without a value gets its first item "-". This means every drop-down
         ' holds a value before saving.
-        For Each rrCurrentRow As DataGridViewRow In dgvInputs.Rows
-            If TypeOf rrCurrentRow.Cells(1) Is DataGridViewComboBoxCell Then
-                Dim comboCell As DataGridViewComboBoxCell = CType(rrCurrentRow.Cells(1), DataGridViewComboBoxCell)
+        For Each row As DataGridViewRow In dgvInputs.Rows
+            If TypeOf row.Cells(1) Is DataGridViewComboBoxCell Then
+                Dim comboCell As DataGridViewComboBoxCell = CType(row.Cells(1), DataGridViewComboBoxCell)
                 If comboCell.Value Is Nothing OrElse String.IsNullOrWhiteSpace(comboCell.Value.ToString()) Then
                     comboCell.Value = comboCell.Items(0)
                 End If
