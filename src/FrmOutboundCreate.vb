@@ -102,12 +102,12 @@ Public Class FrmOutboundCreate
             ' Drop-down rows are read first and then skipped with Continue For. Thickness (101)
             ' appears in both Select blocks because it is a drop-down on some machine centers and
             ' text on others.
-            For Each rrCurrent As DataGridViewRow In dgvInputs.Rows
-                If TypeOf rrCurrent.Cells(1) Is DataGridViewComboBoxCell Then
-                    Dim comboCell As DataGridViewComboBoxCell = CType(rrCurrent.Cells(1), DataGridViewComboBoxCell)
+            For Each row As DataGridViewRow In dgvInputs.Rows
+                If TypeOf row.Cells(1) Is DataGridViewComboBoxCell Then
+                    Dim comboCell As DataGridViewComboBoxCell = CType(row.Cells(1), DataGridViewComboBoxCell)
                     Dim cellValue As String = If(comboCell.Value IsNot Nothing, comboCell.Value.ToString(), "")
-                    Dim codeValue As String = rrCurrent.Cells(0).Value.ToString.Trim
-                    Select Case codeValue
+                    Dim fieldCode As String = row.Cells(0).Value.ToString.Trim
+                    Select Case fieldCode
                         Case "101"
                             mParent.mThickness = cellValue
                         Case "102"
@@ -126,35 +126,35 @@ Public Class FrmOutboundCreate
                 End If
                 ' Empty text cells are skipped, so that FrmMain field keeps whatever it held
                 ' before.
-                If rrCurrent.Cells(0).Value IsNot Nothing AndAlso rrCurrent.Cells(1).Value IsNot Nothing Then
+                If row.Cells(0).Value IsNot Nothing AndAlso row.Cells(1).Value IsNot Nothing Then
 
-                    Dim FieldName As String = rrCurrent.Cells(0).Value.ToString.Trim
-                    Dim FieldValue As String = rrCurrent.Cells(1).Value.ToString.Trim
-                    Select Case FieldName
+                    Dim fieldCode As String = row.Cells(0).Value.ToString.Trim
+                    Dim cellValue As String = row.Cells(1).Value.ToString.Trim
+                    Select Case fieldCode
                         Case "505"
-                            mParent.mAvgLength = FieldValue
+                            mParent.mAvgLength = cellValue
                         Case "510"
-                            mParent.mPieces = FieldValue
+                            mParent.mPieces = cellValue
                         Case "304"
-                            mParent.mLF = FieldValue
+                            mParent.mLF = cellValue
                         Case "309"
-                            mParent.mBF = FieldValue
+                            mParent.mBF = cellValue
                         Case "101"
-                            mParent.mThickness = FieldValue
+                            mParent.mThickness = cellValue
                         Case "103"
-                            mParent.mCap = FieldValue
+                            mParent.mCap = cellValue
                         Case "209"
-                            mParent.mFill = FieldValue
+                            mParent.mFill = cellValue
                         Case "104"
-                            mParent.mWidth = FieldValue
+                            mParent.mWidth = cellValue
                         Case "207"
-                            mParent.mVendor = FieldValue
+                            mParent.mVendor = cellValue
                         Case "305"
-                            mParent.mWorkCenter = FieldValue
+                            mParent.mWorkCenter = cellValue
                         Case "202"
-                            mParent.mCountedBy = FieldValue
+                            mParent.mCountedBy = cellValue
                         Case "501"
-                            mParent.mLengths = FieldValue
+                            mParent.mLengths = cellValue
                     End Select
 
 
