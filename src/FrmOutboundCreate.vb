@@ -163,47 +163,46 @@ Public Class FrmOutboundCreate
         End If
 
         ' The listed sizes map directly. Any other text that does not parse, such as the "-"
-        ' placeholder, leaves mThickness at 0.
-        Dim mThickness As Double
+        ' placeholder, leaves thicknessInches at 0.
+        Dim thicknessInches As Double
         If mParent.mThickness = "1" Then
-            mThickness = 1
+            thicknessInches = 1
         ElseIf mParent.mThickness = "1.25" Then
-            mThickness = 1.25
+            thicknessInches = 1.25
         ElseIf mParent.mThickness = "1.5" Then
-            mThickness = 1.5
+            thicknessInches = 1.5
         ElseIf mParent.mThickness = "1.75" Then
-            mThickness = 1.75
+            thicknessInches = 1.75
         ElseIf mParent.mThickness = "2" Then
-            mThickness = 2
+            thicknessInches = 2
         Else
-            Double.TryParse(mParent.mThickness, mThickness)
+            Double.TryParse(mParent.mThickness, thicknessInches)
         End If
-        Dim mWidth As Double
-        ' A width that does not parse leaves mWidth at 0, and so does the "-" placeholder.
-        Double.TryParse(mParent.mWidth, mWidth)
-        Dim mBF As Double
-        Dim mPieces As Double
-        Dim mAvgLength As Double
+        Dim widthInches As Double
+        ' A width that does not parse leaves widthInches at 0, and so does the "-" placeholder.
+        Double.TryParse(mParent.mWidth, widthInches)
+        Dim linearFeet As Double
+        Dim pieces As Double
+        Dim footage As Double
         If mMachineCenter.MachineCenter = "STACKER" Then
-            ' mAvgLength takes the entered BF, and mBF holds linear feet. For example, BF 100
-            ' with width 4 and thickness 2 gives floor(1200 / 8) = 150. Without a width or
-            ' thickness mBF stays 0.
-            Double.TryParse(mParent.mBF, mAvgLength)
-            If mWidth * mThickness <> 0 Then mBF = Math.Floor((mAvgLength * 12) / (mWidth * mThickness))
+            ' footage takes the entered BF. For example, BF 100 with width 4 and thickness 2 gives
+            ' floor(1200 / 8) = 150 linear feet. Without a width or thickness linearFeet stays 0.
+            Double.TryParse(mParent.mBF, footage)
+            If widthInches * thicknessInches <> 0 Then linearFeet = Math.Floor((footage * 12) / (widthInches * thicknessInches))
         ElseIf mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "RETURN BACK" Or mMachineCenter.MachineCenter = "WASTE FINNS" Or mMachineCenter.MachineCenter = "CHIPPER" Or mMachineCenter.MachineCenter = "TRIM SAW" Or mMachineCenter.MachineCenter = "OUTBOUND PALLET" Or mMachineCenter.MachineCenter = "RETURN PALLET" Then
-            Double.TryParse(mParent.mPieces, mPieces)
-            Double.TryParse(mParent.mAvgLength, mAvgLength)
-            ' mBF holds linear feet here and mAvgLength becomes board feet. For example, 10 pieces
-            ' × 8 ft = 80 LF, and 80 × 4 × 1.5 / 12 = 40 BF.
-            mBF = Math.Ceiling(mPieces * mAvgLength)
-            mAvgLength = Math.Ceiling((mBF * mWidth * mThickness) / 12)
+            Double.TryParse(mParent.mPieces, pieces)
+            Double.TryParse(mParent.mAvgLength, footage)
+            ' footage first holds the average length and then becomes board feet. For example,
+            ' 10 pieces × 8 ft = 80 LF, and 80 × 4 × 1.5 / 12 = 40 BF.
+            linearFeet = Math.Ceiling(pieces * footage)
+            footage = Math.Ceiling((linearFeet * widthInches * thicknessInches) / 12)
         Else
-            Double.TryParse(mParent.mAvgLength, mAvgLength)
-            ' mBF takes the entered LF; a blank or "-" LF counts as 0. For example, LF 96, width 6
-            ' and thickness 1 give 48. From here on, mAvgLength carries the board-foot figure used
-            ' for the label, the tile and the running total.
-            Double.TryParse(mParent.mLF, mBF)
-            mAvgLength = Math.Ceiling((mBF * mWidth * mThickness) / 12)
+            Double.TryParse(mParent.mAvgLength, footage)
+            ' A blank or "-" LF counts as 0. For example, LF 96, width 6 and thickness 1 give 48.
+            ' From here on, footage carries the board-foot figure used for the label, the tile and
+            ' the running total.
+            Double.TryParse(mParent.mLF, linearFeet)
+            footage = Math.Ceiling((linearFeet * widthInches * thicknessInches) / 12)
         End If
         Dim qty As Integer
         Integer.TryParse(mParent.mInput, qty)
@@ -236,12 +235,12 @@ Public Class FrmOutboundCreate
         newInfo.MachineCenter = Me.mMachineCenter.MachineCenter
         newInfo.MachineID = App.Configuration.MachineID
         newInfo.Type = cbType.Text
-        ' When no LF was entered, mBF is used instead. Outside the STACKER and piece-count
-        ' branches mBF is then 0.
+        ' When no LF was entered, linearFeet is used instead. Outside the STACKER and
+        ' piece-count branches it is then 0.
         If Not String.IsNullOrWhiteSpace(mParent.mLF) Then
             newInfo.LF = mParent.mLF
         Else
-            newInfo.LF = mBF.ToString
+            newInfo.LF = linearFeet.ToString
         End If
         If Not String.IsNullOrWhiteSpace(mParent.mPly) Then
             newInfo.Ply = mParent.mPly & " PLY"
@@ -249,10 +248,10 @@ Public Class FrmOutboundCreate
         newInfo.Cap = mParent.mCap
         newInfo.Fill = mParent.mFill
         newInfo.NumOfFill = mParent.mNumOfFill
-        newInfo.BF = mAvgLength.ToString
-        ' Only the piece-count branch sets mPieces, so other machine centers print a blank PC.
-        If mPieces > 0 Then
-            newInfo.PC = mPieces.ToString
+        newInfo.BF = footage.ToString
+        ' Only the piece-count branch sets pieces, so other machine centers print a blank PC.
+        If pieces > 0 Then
+            newInfo.PC = pieces.ToString
         Else
             newInfo.PC = ""
         End If
@@ -301,8 +300,8 @@ Public Class FrmOutboundCreate
             End If
         End If
         ' The tile caption reads, for example, "40 x BF" when the output unit is BF.
-        mParent.AddOutboundTile(mAvgLength.ToString & " x " & Me.mMachineCenter.OutputQuantityUnit, newInfo, False)
-        mParent.TotalInput += mAvgLength
+        mParent.AddOutboundTile(footage.ToString & " x " & Me.mMachineCenter.OutputQuantityUnit, newInfo, False)
+        mParent.TotalInput += footage
         Close()
     End Sub
 
