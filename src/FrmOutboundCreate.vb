@@ -209,8 +209,8 @@ Public Class FrmOutboundCreate
         ' Create new UnitMaster
         Dim newPallet As New RenleTro.Velvalin.Core.UnitMaster With {
             .ProdRun = mProdRun.ProdRun,
-            .InboundUnit = CStr(0),
-            .OutboundUnit = CStr(0),
+            .InboundUnit = "0",
+            .OutboundUnit = "0",
             .UMCost = qty,
             .CountedBy = mParent.mCountedBy,
             .UnusedMaterialAmt = 0,
@@ -268,25 +268,25 @@ Public Class FrmOutboundCreate
         newInfo.CountedBy = mParent.mCountedBy.Replace("""", "")
         ' "/" is written as the current culture's date separator.
         newInfo.DateField = Date.Now.ToString("MM/dd/yy")
-        newInfo.ProductSize = mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.ToString.Replace("""", "")
+        newInfo.ProductSize = mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "")
 
         If mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOUBLE BLADE" Then
             ' For example, species C, item code A, thickness 2, width 3.5 and lengths 8 give
             ' "CA2x3.508". Width is right-padded with zeros to four characters.
-            newInfo.ItemCode = mParent.mSpecies & mParent.mItemCode & mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0") & mParent.mLengths.Replace("""", "")
+            newInfo.ItemCode = mParent.mSpecies & mParent.mItemCode & mParent.mThickness.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").PadRight(4, "0") & mParent.mLengths.Replace("""", "")
         Else
             If mMachineCenter.WidthRequired Then
                 If mMachineCenter.MachineCenter = "" Then
                     ' Only the first character of thickness is kept, so "1.25" and "1.5" both give
                     ' "1". An empty thickness makes Substring throw.
-                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0") & ""
+                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").PadRight(4, "0") & ""
                 Else
-                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0")
+                    newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mGrade.Replace("""", "") & mParent.mItemCode.Replace("""", "") & "x" & mParent.mWidth.Replace("""", "").PadRight(4, "0")
                 End If
             Else
                 ' This form has no "x" and no grade. For example, C, 2, X and width 4 give
                 ' "C2X4000".
-                newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mItemCode & mParent.mWidth.Replace("""", "").Replace("""", "").PadRight(4, "0")
+                newInfo.ItemCode = mParent.mSpecies & mParent.mThickness.Replace("""", "").Substring(0, 1) & mParent.mItemCode & mParent.mWidth.Replace("""", "").PadRight(4, "0")
             End If
 
             If mMachineCenter.MachineCenter = "STACKER" Or mMachineCenter.MachineCenter = "SLEEPER" Or mMachineCenter.MachineCenter = "DOCK" Then
@@ -311,8 +311,7 @@ Public Class FrmOutboundCreate
     Private Sub dgvInputs_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgvInputs.CellBeginEdit
         Dim cell = dgvInputs.Rows(e.RowIndex).Cells(e.ColumnIndex)
         If cell.Value IsNot Nothing Then
-            Dim cleanedValue = cell.Value.ToString().Replace("""", "")
-            cell.Value = cleanedValue
+            cell.Value = cell.Value.ToString().Replace("""", "")
         End If
     End Sub
 
@@ -320,13 +319,13 @@ Public Class FrmOutboundCreate
         ' Ensure index is valid
         If dgvInputs Is Nothing OrElse e.RowIndex < 0 OrElse e.ColumnIndex < 0 Then Exit Sub
 
-        Dim value As DataGridViewCell = dgvInputs.Rows(e.RowIndex).Cells(e.ColumnIndex)
-        If value Is Nothing Then Exit Sub
+        Dim cell As DataGridViewCell = dgvInputs.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If cell Is Nothing Then Exit Sub
 
         ' A cleared cell becomes "-", matching the drop-down placeholder. The save then stores "-"
         ' in the matching FrmMain field.
-        If value.Value Is Nothing OrElse String.IsNullOrWhiteSpace(value.Value.ToString()) Then
-            value.Value = "-"
+        If cell.Value Is Nothing OrElse String.IsNullOrWhiteSpace(cell.Value.ToString()) Then
+            cell.Value = "-"
         End If
     End Sub
 End Class
